@@ -1,0 +1,3 @@
+Public Class Shareware
+
+End Class
