@@ -1,0 +1,1 @@
+CREATE TABLE blood (Date TEXT, Value TEXT);
