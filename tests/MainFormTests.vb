@@ -105,13 +105,12 @@ Public Class MainFormTests
                      File.ReadAllLines("Print.txt"))
 
         ' cups-pdf writes the page that reached the default printer under ~/PDF.
+        Dim pdfs As DirectoryInfo = Directory.CreateDirectory(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF"))
         Dim printed As String = ""
         For tries As Integer = 1 To 60
-            For Each pdf As String In Directory.GetFiles(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF"), "*.pdf")
-                If File.GetLastWriteTime(pdf) >= started Then
-                    Dim pdftotext As Process = Process.Start(New ProcessStartInfo("pdftotext", """" & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-                    printed = pdftotext.StandardOutput.ReadToEnd()
-                    If printed.Contains("**** 120") Then Exit For
+            For Each pdf As FileInfo In pdfs.GetFiles("*.pdf")
+                If pdf.LastWriteTime >= started AndAlso Not printed.Contains("**** 120") Then
+                    printed = Process.Start(New ProcessStartInfo("pdftotext", """" & pdf.FullName & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True}).StandardOutput.ReadToEnd()
                 End If
             Next
             If printed.Contains("**** 120") Then Exit For
