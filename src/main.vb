@@ -36,6 +36,7 @@ Public Class main
         DBCommand.Parameters.AddWithValue("?", tbReading.Text)
 
         numRows = DBCommand.ExecuteNonQuery()
+        Connection.Close()
         tbReading.Text = ""
         tbReading.Focus()
 
@@ -160,9 +161,9 @@ Public Class main
 
         Dim BPCS As New OleDb.OleDbConnection(strCS)
         BPCS.Open()
-        ' One query runs for each day. The loop stops only when the day equals the end day, so the
-        ' end day must not come before the start day.
-        While startvalue
+        ' One query runs for each day, from the start day until the day equals the end day; an end
+        ' day before the start day gives no days.
+        While startvalue AndAlso dtString <= dtEnd
             Dim strSelect As String = "SELECT Value FROM blood WHERE Date = ?"
             Dim myCommand As New OleDb.OleDbCommand(strSelect, BPCS)
             myCommand.Parameters.AddWithValue("?", CStr(dtString))
@@ -175,6 +176,7 @@ Public Class main
                 dblTotal = dblTotal + dblCurrent
                 strDocument = (strDocument & dtString & " ****   " & dblCurrent & vbCrLf)
             End While
+            dr.Close()
 
             If dtString = dtEnd Then
                 startvalue = False
@@ -184,6 +186,7 @@ Public Class main
 
 
         End While
+        BPCS.Close()
         strDocument = strDocument & vbCrLf & "Average Between ----   " & dtStart & " and " & dtEnd & " is ****    "
         ' With no readings, the division is skipped and text is shown instead.
         If intCount = 0 Then
@@ -207,7 +210,7 @@ Public Class main
         Dim BPCS As New OleDb.OleDbConnection(strCS)
         BPCS.Open()
 
-        While startvalue
+        While startvalue AndAlso dtString <= dtEnd
             Dim strSelect As String = "SELECT Value FROM blood WHERE Date = ?"
             Dim myCommand As New OleDb.OleDbCommand(strSelect, BPCS)
             myCommand.Parameters.AddWithValue("?", CStr(dtString))
@@ -219,12 +222,14 @@ Public Class main
                 dblCurrent = dr.GetString(0)
                 dblTotal = dblTotal + dblCurrent
             End While
+            dr.Close()
             If dtString = dtEnd Then
                 startvalue = False
             Else
                 dtString = dtString.AddDays(1)
             End If
         End While
+        BPCS.Close()
 
         If intCount = 0 Then
             tbAverage.Text = "No Readings"

@@ -12,6 +12,7 @@ Public Class MainFormTests
         Dim connection As New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=Blood.mdb")
         connection.Open()
         Call New OleDb.OleDbCommand(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Blood.sql")), connection).ExecuteNonQuery()
+        connection.Close()
         ' The program starts with First, whose button opens the main form.
         Forms.First.Show()
         Forms.First.btnStart.PerformClick()
@@ -50,6 +51,12 @@ Public Class MainFormTests
         Return message
     End Function
 
+    ' How many handles this process holds open on this test's Blood.mdb.
+    Private Function OpenDatabaseHandles() As Integer
+        Dim fds As String = Process.Start(New ProcessStartInfo("ls", "-l /proc/" & Process.GetCurrentProcess().Id & "/fd") With {.UseShellExecute = False, .RedirectStandardOutput = True}).StandardOutput.ReadToEnd()
+        Return Text.RegularExpressions.Regex.Matches(fds, Text.RegularExpressions.Regex.Escape(Path.GetFullPath("Blood.mdb"))).Count
+    End Function
+
     Private Sub PickRange(ByVal startDay As Date, ByVal endDay As Date)
         Forms.main.mcBP.SetDate(startDay)
         Forms.main.mcBPE.SetDate(endDay)
@@ -74,12 +81,18 @@ Public Class MainFormTests
         SubmitReadings()
         Forms.main.btnAverage.PerformClick()
         Assert.Equal("110", Forms.main.tbAverage.Text)
+        Assert.Equal(0, OpenDatabaseHandles())
     End Sub
 
     <Fact>
     Public Sub ShowAverageOverAnEmptyRangeSaysNoReadings()
         Submit(Day, "100")
         PickRange(Day.AddDays(1), Day.AddDays(3))
+        Forms.main.btnAverage.PerformClick()
+        Assert.Equal("No Readings", Forms.main.tbAverage.Text)
+        ' An end day before the start day is a range with no days.
+        PickRange(Day, Day.AddDays(-1))
+        Forms.main.tbAverage.Text = ""
         Forms.main.btnAverage.PerformClick()
         Assert.Equal("No Readings", Forms.main.tbAverage.Text)
     End Sub
@@ -120,11 +133,15 @@ Public Class MainFormTests
         Assert.Contains("**** 120", printed)
         Assert.Contains("is **** 110", printed)
         Assert.DoesNotContain("500", printed)
+        Assert.Equal(0, OpenDatabaseHandles())
     End Sub
 
     <Fact>
     Public Sub PrintRangeOverAnEmptyRangeEndsInNoReadings()
         PickRange(Day, Day.AddDays(1))
+        Assert.Null(ClickAndCloseMessage(Forms.main.btnPrintRange))
+        Assert.EndsWith(" is ****    No Readings", File.ReadAllText("Print.txt"))
+        PickRange(Day.AddDays(1), Day)
         Assert.Null(ClickAndCloseMessage(Forms.main.btnPrintRange))
         Assert.EndsWith(" is ****    No Readings", File.ReadAllText("Print.txt"))
     End Sub

@@ -7,6 +7,7 @@ Namespace System.Data.OleDb
 
     Public Class OleDbConnection
         Friend Connection As SqliteConnection
+        Friend Commands As New Collections.Generic.List(Of SqliteCommand)
 
         Public Sub New(ByVal connectionString As String)
             Dim builder As New Common.DbConnectionStringBuilder()
@@ -16,6 +17,14 @@ Namespace System.Data.OleDb
 
         Public Sub Open()
             Connection.Open()
+        End Sub
+
+        ' Closing releases the commands' statements too, or SQLite would keep the file open.
+        Public Sub Close()
+            For Each command As SqliteCommand In Commands
+                command.Dispose()
+            Next
+            Connection.Close()
         End Sub
     End Class
 
@@ -38,6 +47,7 @@ Namespace System.Data.OleDb
 
         Public Sub New(ByVal commandText As String, ByVal connection As OleDbConnection)
             Command = New SqliteCommand(commandText, connection.Connection)
+            connection.Commands.Add(Command)
             Parameters = New OleDbParameterCollection(Command)
         End Sub
 
@@ -64,5 +74,9 @@ Namespace System.Data.OleDb
         Public Function GetString(ByVal ordinal As Integer) As String
             Return Reader.GetString(ordinal)
         End Function
+
+        Public Sub Close()
+            Reader.Close()
+        End Sub
     End Class
 End Namespace
