@@ -126,10 +126,9 @@ Public Class main
 
         'determine whether or not to print and additional 
         'pages -- this value should be true if you have more text 
-        ' to print (i.e. not null)
-        If line IsNot Nothing Then
-            ' A line that is not Nothing means the page filled before the file ended, so another
-            ' page is asked for.
+        ' to print (i.e. the file is not used up)
+        If file.Peek() <> -1 Then
+            ' The page filled before the file ended, so another page is asked for.
             e.HasMorePages = True
         Else
             e.HasMorePages = False
