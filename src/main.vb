@@ -20,7 +20,6 @@ Public Class main
             MsgBox("Must enter a numeric value")
             Exit Sub
         End If
-        Dim numRows As Integer
         Dim strCommand As String
         Dim Connection As New OleDb.OleDbConnection(strCS)
         Connection.Open()
@@ -35,7 +34,7 @@ Public Class main
         ' The reading is stored as the text typed in, after the IsNumeric check above.
         DBCommand.Parameters.AddWithValue("?", tbReading.Text)
 
-        numRows = DBCommand.ExecuteNonQuery()
+        DBCommand.ExecuteNonQuery()
         Connection.Close()
         tbReading.Text = ""
         tbReading.Focus()
@@ -140,8 +139,6 @@ Public Class main
     End Sub
 
     Private Sub beginprint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs)
-        'get the user-defined page settings
-        Dim defaultPageSettings As System.Drawing.Printing.PageSettings = pd.DefaultPageSettings
         pf = New System.Drawing.Font("Times New Roman", 10)
     End Sub
 
