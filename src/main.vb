@@ -153,16 +153,16 @@ Public Class main
         ' days included.
         Dim dtStart As Date = mcBP.SelectionRange.Start
         Dim dtEnd As Date = mcBPE.SelectionRange.Start
-        Dim dtString As Date = dtStart
+        Dim dtDay As Date = dtStart
 
         Dim BPCS As New OleDb.OleDbConnection(strCS)
         BPCS.Open()
         ' One query runs for each day, from the start day until the day equals the end day; an end
         ' day before the start day gives no days.
-        While startvalue AndAlso dtString <= dtEnd
+        While startvalue AndAlso dtDay <= dtEnd
             Dim strSelect As String = "SELECT Value FROM blood WHERE Date = ?"
             Dim myCommand As New OleDb.OleDbCommand(strSelect, BPCS)
-            myCommand.Parameters.AddWithValue("?", CStr(dtString))
+            myCommand.Parameters.AddWithValue("?", CStr(dtDay))
             Dim dr As OleDb.OleDbDataReader
             dr = myCommand.ExecuteReader()
             While dr.Read()
@@ -170,14 +170,14 @@ Public Class main
                 ' Value is read as a string and converted to Double when it is assigned.
                 dblCurrent = dr.GetString(0)
                 dblTotal = dblTotal + dblCurrent
-                strDocument = (strDocument & dtString & " ****   " & dblCurrent & vbCrLf)
+                strDocument = (strDocument & dtDay & " ****   " & dblCurrent & vbCrLf)
             End While
             dr.Close()
 
-            If dtString = dtEnd Then
+            If dtDay = dtEnd Then
                 startvalue = False
             Else
-                dtString = dtString.AddDays(1)
+                dtDay = dtDay.AddDays(1)
             End If
 
 
@@ -201,15 +201,15 @@ Public Class main
         Dim startvalue As Boolean = True
         Dim dtStart As Date = mcBP.SelectionRange.Start
         Dim dtEnd As Date = mcBPE.SelectionRange.Start
-        Dim dtString As Date = dtStart
+        Dim dtDay As Date = dtStart
 
         Dim BPCS As New OleDb.OleDbConnection(strCS)
         BPCS.Open()
 
-        While startvalue AndAlso dtString <= dtEnd
+        While startvalue AndAlso dtDay <= dtEnd
             Dim strSelect As String = "SELECT Value FROM blood WHERE Date = ?"
             Dim myCommand As New OleDb.OleDbCommand(strSelect, BPCS)
-            myCommand.Parameters.AddWithValue("?", CStr(dtString))
+            myCommand.Parameters.AddWithValue("?", CStr(dtDay))
             Dim dr As OleDb.OleDbDataReader
 
             dr = myCommand.ExecuteReader()
@@ -219,10 +219,10 @@ Public Class main
                 dblTotal = dblTotal + dblCurrent
             End While
             dr.Close()
-            If dtString = dtEnd Then
+            If dtDay = dtEnd Then
                 startvalue = False
             Else
-                dtString = dtString.AddDays(1)
+                dtDay = dtDay.AddDays(1)
             End If
         End While
         BPCS.Close()
